@@ -169,7 +169,7 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonYes.Click      '点击"是"
         ' LabelCode is shown only after a city has been picked, so no unset code gets written.
         If LabelCode.Visible Then
-            ChangeCode()
+            If Not ChangeCode() Then Exit Sub
             ' The refresh runs after the write so the widget picks up the new values.
             Shell("C:\Program Files\Rainmeter\rainmeter.exe !refresh OfficeSuit\天气", AppWinStyle.MinimizedFocus)
             End
@@ -213,6 +213,7 @@ Public Class Form1
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+            Return False
         End Try
         Return True
     End Function
@@ -240,6 +241,7 @@ Public Class Form1
         Dim number As Integer
         number = ComboBoxPro.SelectedIndex
         ComboBoxCity.Items.Clear()
+        LabelCode.Visible = False
         Dim j As Integer
 
         For j = 0 To cities(number) - 1

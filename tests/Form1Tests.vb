@@ -39,6 +39,8 @@ Public Class Form1Tests
             Choose(form, "ComboBoxCity", 1)
             Assert.True(form.Controls("LabelCode").Visible)
             Assert.Equal("101280601", form.Controls("LabelCode").Text)
+            Choose(form, "ComboBoxPro", 0)
+            Assert.False(form.Controls("LabelCode").Visible)
         End Using
     End Sub
 
