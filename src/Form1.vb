@@ -18,7 +18,7 @@ Public Class Form1
         Dim cityList As String
         Dim linestr As String = 1
         Dim splitstr As String = "{}[],"
-        Dim everyline() As String = {}
+        Dim provincelist() As String = {}
         Dim namelist() As String = {}
         Dim pinyinlist() As String = {}
         Dim codelist() As String = {}
@@ -65,11 +65,11 @@ Public Class Form1
                         Dim tempString As String = temp(times)
                         Select Case tempString
                             Case "province"
-                                ReDim Preserve everyline(i)
+                                ReDim Preserve provincelist(i)
                                 ' Stepping the loop variable consumes the value, so it is not
                                 ' matched as a key on the next pass.
                                 times = times + 1
-                                everyline(i - 1) = temp(times)
+                                provincelist(i - 1) = temp(times)
                             Case "cityName"
                                 ReDim Preserve namelist(i)
                                 times = times + 1
@@ -95,7 +95,7 @@ Public Class Form1
                 Else
                     flag = True                                '载入省份到下拉列表
                     For Each p As String In province
-                        If p = everyline(k) Then
+                        If p = provincelist(k) Then
                             flag = False
                             Exit For
                         End If
@@ -106,7 +106,7 @@ Public Class Form1
                 End If
                 If provinces > province.Length Then
                     ReDim Preserve province(provinces - 1)
-                    province(provinces - 1) = everyline(k)
+                    province(provinces - 1) = provincelist(k)
                 End If
             Next
 
@@ -118,7 +118,7 @@ Public Class Form1
             For k = 0 To provinces - 1
 
                 For m As Integer = 0 To i - 1
-                    If everyline(m) = province(k) Then
+                    If provincelist(m) = province(k) Then
                         cities(k) += 1
                     End If
                 Next
@@ -132,7 +132,7 @@ Public Class Form1
                 Dim size As Integer = 0
                 For m As Integer = 0 To i - 1
                     If size < cities(k) Then
-                        If everyline(m) = province(k) Then
+                        If provincelist(m) = province(k) Then
                             cityName(k)(size) = namelist(m)
                             size += 1
                         End If
@@ -146,7 +146,7 @@ Public Class Form1
                 Dim size As Integer = 0
                 For m As Integer = 0 To i - 1
                     If size < cities(k) Then
-                        If everyline(m) = province(k) Then
+                        If provincelist(m) = province(k) Then
                             cityCode(k)(size) = codelist(m)
                             size += 1
                         End If
