@@ -166,7 +166,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonYes.Click      '点击"是"
+    Private Sub ButtonYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonYes.Click      '点击"是"
         ' LabelCode is shown only after a city has been picked, so no unset code gets written.
         If LabelCode.Visible Then
             If Not ChangeCode() Then Exit Sub
@@ -179,7 +179,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExit.Click    '点击"否"
+    Private Sub ButtonExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExit.Click    '点击"否"
         End
     End Sub
     Public Sub Initform()                                             '初始化窗体
