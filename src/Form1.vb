@@ -16,7 +16,7 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Initform()
         Dim cityList As String
-        Dim linestr As String = 1
+        Dim linestr As String = ""
         Dim splitstr As String = "{}[],"
         Dim provincelist() As String = {}
         Dim namelist() As String = {}
@@ -62,8 +62,7 @@ Public Class Form1
                     i = i + 1
                     Dim num As Integer = times - 1
                     For times = 0 To num
-                        Dim tempString As String = temp(times)
-                        Select Case tempString
+                        Select Case temp(times)
                             Case "province"
                                 ReDim Preserve provincelist(i)
                                 ' Stepping the loop variable consumes the value, so it is not
