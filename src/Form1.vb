@@ -221,12 +221,10 @@ Public Class Form1
     ''' keeps indexes 0 to 2 and gives C:\a\b.
     ''' </summary>
     Public Function GetPath(ByVal level As Integer) As String        '获取路径
-        Dim list As Object = Split(Application.StartupPath, "\")
-        Dim num As Object = list.Length - level - 1
+        Dim list() As String = Split(Application.StartupPath, "\")
+        Dim num As Integer = list.Length - level - 1
         ReDim Preserve list(num)
-        Dim City As String
-        City = Join(list, "\")
-        Return City
+        Return Join(list, "\")
     End Function
 
     Private Sub ComboBoxCity_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxCity.SelectedIndexChanged
